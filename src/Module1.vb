@@ -58,7 +58,7 @@ Module Module1
         Dim programfiles As String
         programfiles = My.Computer.FileSystem.SpecialDirectories.ProgramFiles + "\" + Application.CompanyName + "\" + Application.ProductName
         appdata = My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData
-        appdata = appdata.Substring(0, appdata.LastIndexOf("\"))
+        appdata = appdata.Substring(0, appdata.LastIndexOf(System.IO.Path.DirectorySeparatorChar))
         Return appdata
     End Function
     Sub init_app()

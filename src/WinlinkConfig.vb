@@ -431,7 +431,7 @@ Module WinlinkConfig
         End If
 
         UpdateSimulateINI("POP3", "Username", Sitedata.Callsign)
-        UpdateSimulateINI("POP3", "Password", Crypt.Encrypt(Sitedata.EmailPassword, "ENCRYPTION_KEY_PLACEHOLDER"))
+        UpdateSimulateINI("POP3", "Password", Crypt.Crypt(Sitedata.EmailPassword, "ENCRYPTION_KEY_PLACEHOLDER"))
 
     End Sub
 

@@ -348,6 +348,14 @@ Partial Public Class frmMain
         Packetdata.MaxFrames = nudMaxFrames.Value
     End Sub
 
+    Private Sub nudPacketLength_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudPacketLength.ValueChanged
+        Packetdata.PacketLength = nudPacketLength.Value
+    End Sub
+
+    Private Sub nudMaxStreams_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudMaxStreams.ValueChanged
+        Packetdata.MaxStreams = nudMaxStreams.Value
+    End Sub
+
     Private Sub txtRMSBaseCallsign_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtRMSBaseCallsign.KeyPress
         Select Case e.KeyChar()
             Case "A"c To "Z"c
@@ -558,12 +566,12 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Index 3 is the fourth tab. Folder checks run only when it is selected, so reordering the
-    ''' tabs changes which tab triggers them.
+    ''' Index 4 is the fifth tab, Program locations (TabPage3), which holds the folder labels. Folder
+    ''' checks run only when it is selected, so reordering the tabs changes which tab triggers them.
     ''' </summary>
     Private Sub TabControl1_Selected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles TabControl1.Selected
         Debug.Print("TabPageIndex " & e.TabPageIndex)
-        If e.TabPageIndex = 3 Then
+        If e.TabPageIndex = 4 Then
             CheckFolders()
         End If
     End Sub

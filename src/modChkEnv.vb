@@ -226,6 +226,7 @@ Module modChkEnv
             blnEnvironmentCheck = True
         Else
             frmCheckEnv.Timer1.Interval = 5000
+            frmCheckEnv.Timer1.Enabled = True
             frmCheckEnv.TextBox1.BackColor = Color.LightGreen
             frmCheckEnv.btnContinue.Text = Language.Translate("Continue")
             frmCheckEnv.btnClipboard.Text = Language.Translate("Copy to Clipboard")
