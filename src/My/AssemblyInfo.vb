@@ -14,3 +14,4 @@ Option Explicit On
 
 <Assembly: System.Reflection.AssemblyVersion("1.0.0.0")>
 <Assembly: System.Reflection.AssemblyFileVersion("1.0.0.0")>
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("BrimeTor.Tests")>
