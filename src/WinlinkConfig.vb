@@ -758,9 +758,9 @@ Module WinlinkConfig
                 strLogging = strLogging & "  *** not equal: " & strvalue & vbCrLf
             End If
 
-            strLogging = strLogging & "  check registry key " & "HKEY_CURRENT_USER\Software\AGWMonitor\AGWMonitor\SETTINGS" & " : " & "MONITORMYCOLOR" & " to ff" & vbCrLf
-            strvalue = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\AGWMonitor\AGWMonitor\SETTINGS", "MONITORMYCOLOR", "ff")
-            If (strvalue = "ff") Then
+            strLogging = strLogging & "  check registry key " & "HKEY_CURRENT_USER\Software\AGWMonitor\AGWMonitor\SETTINGS" & " : " & "MONITORMYCOLOR" & " to " & intMonitorMyColor & vbCrLf
+            strvalue = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\AGWMonitor\AGWMonitor\SETTINGS", "MONITORMYCOLOR", "")
+            If (strvalue = CStr(intMonitorMyColor)) Then
             Else
                 strLogging = strLogging & "  *** not equal : " & strvalue & vbCrLf
             End If

@@ -47,9 +47,8 @@ Public Class ProfileTests
         Raise(MainWindow(), "Form1_Load")
         MainWindow().txtCallsign.Text = "PA9SAV"
         MainWindow().nudMaxFrames.Value = 2
-        MainWindow().rdbDisableStartup.Checked = True
-        MainWindow().rdbModePacket.Checked = True
-        MainWindow().rbtOpModeHoldForInternet.Checked = True
+        Choose(MainWindow().rdbModePacket)
+        Choose(MainWindow().rbtOpModeHoldForInternet)
         MainWindow().cmbEmailClients.SelectedIndex = 0
         Raise(MainWindow(), "SaveSettingsToolStripMenuItem_Click")
         Dim ini As New IniFile(cThisApp.strIniFilePath)

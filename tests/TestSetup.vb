@@ -36,6 +36,8 @@ Module TestSetup
         If File.Exists(strIniPath) Then File.Delete(strIniPath)
         If strIni IsNot Nothing Then File.WriteAllText(strIniPath, strIni)
         init_app()
+        ' Backups are named to the second; each test keeps its own, so that two tests in one second don't meet.
+        cThisApp.strBackupFolder = strRoot & "-backups"
         Return strRoot
     End Function
 
@@ -47,6 +49,12 @@ Module TestSetup
     Function CheckWindow() As frmCheckEnv
         Return Global.BrimeTor.My.MyProject.Forms.frmCheckEnv
     End Function
+
+    ''' <summary>Picks a radio button as a click does, also when an earlier test left it checked.</summary>
+    Sub Choose(ByVal button As RadioButton)
+        button.Checked = False
+        button.Checked = True
+    End Sub
 
     ''' <summary>Runs a form's event handler as the control's event would.</summary>
     Sub Raise(ByVal form As Form, ByVal strHandler As String, Optional ByVal e As EventArgs = Nothing)
