@@ -98,8 +98,9 @@ Partial Public Class frmMain
 
     Private Sub OpenBackupFolderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenBackupFolderToolStripMenuItem.Click
         Try
-            ' A failure to launch explorer is reported with the folder path rather than raised.
-            System.Diagnostics.Process.Start("explorer.exe", cThisApp.strBackupFolder)
+            ' A failure to launch explorer is reported with the folder path rather than raised. The
+            ' quotes keep the folder one argument, backslashes and spaces included.
+            System.Diagnostics.Process.Start("explorer.exe", """" & cThisApp.strBackupFolder & """")
         Catch ex As Exception
             MsgBox(Language.Translate("Cannot open Backup folder") & vbCrLf & cThisApp.strBackupFolder, MsgBoxStyle.Critical, cThisApp.strTitle & " , Error")
         End Try
@@ -123,7 +124,7 @@ Partial Public Class frmMain
 
     Private Sub OpenLogsFolderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenLogsFolderToolStripMenuItem.Click
         Try
-            System.Diagnostics.Process.Start("explorer.exe", cThisApp.strLogFolder)
+            System.Diagnostics.Process.Start("explorer.exe", """" & cThisApp.strLogFolder & """")
         Catch ex As Exception
             MsgBox(Language.Translate("Cannot open Logfile folder") & vbCrLf & cThisApp.strLogFolder, MsgBoxStyle.Critical, cThisApp.strTitle & " , Error")
         End Try

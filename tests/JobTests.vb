@@ -77,7 +77,6 @@ Public Class JobTests
         Assert.Equal("PA3UPD", My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\AGWMonitor\AGWMonitor\SETTINGS", "MYCALL", ""))
         Assert.True(File.Exists(strRoot & "/callania/callania_paclinkscheduler/dummyload.vbs"))
         Assert.StartsWith("C:\windows\system32\notepad.exe", File.ReadAllText(strRoot & "/callania/callania_paclinkscheduler/daresdigi.ini"))
-        Threading.Thread.Sleep(1100)
         Raise(MainWindow(), "btnSimulate_Click")
         Assert.DoesNotContain("not equal", NewestLog("DWC_Config"))
     End Sub
@@ -149,5 +148,29 @@ Public Class JobTests
         Raise(MainWindow(), "tmrClearToolstripText_Tick")
         Assert.Equal("", MainWindow().ToolStripStatusLabel3.Text)
         Assert.False(MainWindow().tmrClearToolstripText.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub OpenBackupAndLogsFolderStartExplorerOnTheFolder()
+        Install()
+        Dim strBin As String = Path.Combine(Path.GetTempPath(), "brimetor-explorer-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(strBin)
+        File.WriteAllText(strBin & "/explorer.exe", "#!/bin/sh" & vbLf & "printf '%s\n' ""$@"" >> " & strBin & "/opened" & vbLf)
+        Process.Start("chmod", "+x " & strBin & "/explorer.exe").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", strBin & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Raise(MainWindow(), "OpenBackupFolderToolStripMenuItem_Click")
+        Raise(MainWindow(), "OpenLogsFolderToolStripMenuItem_Click")
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Do Until File.Exists(strBin & "/opened") AndAlso File.ReadAllLines(strBin & "/opened").Length = 2 OrElse sw.ElapsedMilliseconds > 5000
+            Threading.Thread.Sleep(100)
+        Loop
+        Assert.Equal({cThisApp.strBackupFolder, cThisApp.strLogFolder}, File.ReadAllLines(strBin & "/opened").OrderBy(Function(l) l.Length).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub ProblemSolvingInformationNamesTheOperatingSystemVersion()
+        Dim v As Version = Environment.OSVersion.Version
+        Assert.Equal(v.Major & "." & v.Minor & "." & v.Build & "." & v.Revision, GetOSVersion())
+        Assert.StartsWith(If(Environment.OSVersion.Platform = PlatformID.Unix, "Unix", ""), GetOSName())
     End Sub
 End Class
