@@ -2,6 +2,8 @@ Public Class CheckEnvTests
     Private Const AgwKey As String = "HKEY_CURRENT_USER\Software\AGWMonitor\AGWMonitor\SETTINGS"
 
     Private Function RunCheck(ByVal strList As String) As String
+        ' Without a network the check stops at a message box; fail instead of waiting for a click.
+        Assert.True(My.Computer.Network.IsAvailable, "the check needs a network interface")
         WebPages("http://www.radio-net.example/downloads/checkthis.txt") = strList.Replace(vbCrLf, vbLf)
         WebPages("http://www.dnswatch.info/") = "<div>A record found: 127.0.0.1 </div>"
         ' The window's first load runs init_app and the check in Dutch; the check is then run again in English,

@@ -25,6 +25,19 @@ Module TestSetup
     Sub New()
         WebRequest.RegisterPrefix("http://www.radio-net.example/", New MemoryWeb)
         WebRequest.RegisterPrefix("http://www.dnswatch.info/", New MemoryWeb)
+        ' The tests register their installs; the machine's own InstallPath comes back when they end.
+        Dim original As Object = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CALLANIA\Winlink", "InstallPath", Nothing)
+        Dim restore As EventHandler =
+            Sub()
+                If original IsNot Nothing Then
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CALLANIA\Winlink", "InstallPath", original)
+                Else
+                    My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\CALLANIA\Winlink", True).DeleteValue("InstallPath", False)
+                End If
+            End Sub
+        ' xunit runs the tests in an AppDomain of their own, which is unloaded at the end.
+        AddHandler AppDomain.CurrentDomain.DomainUnload, restore
+        AddHandler AppDomain.CurrentDomain.ProcessExit, restore
     End Sub
 
     ''' <summary>Runs init_app against a new stand-in install; returns the install folder.</summary>
