@@ -34,9 +34,7 @@ Public Class MainWindowTests
         Dim ini As New IniFile(cThisApp.strIniFilePath)
         Assert.Equal("128", ini.GetString("Default_PacketRadio_Parameters", "PacketLenght", ""))
         Assert.Equal("2", ini.GetString("Default_PacketRadio_Parameters", "MaxStreams", ""))
-        blnSimulate = False
-        RMSPacket(ProgramPaths.RMSPacket & "\" & ProgramPaths.IniRMSPacket)
-        Dim rms As New IniFile(strRoot & "/RMS Packet/RMS Packet.ini")
+        Dim rms As IniFile = RmsPacketIni(strRoot)
         Assert.Equal("128", rms.GetString("Port 1 Properties", "Packet Length", ""))
         Assert.Equal("2", rms.GetString("Port 1 Properties", "Max Streams", ""))
         Assert.EndsWith(",PL:128,MF:4,MS:2", rms.GetString("Port 1 Properties", "Beacon Text", ""))

@@ -1,10 +1,4 @@
 Public Class RulesTests
-    Private Function RmsPacketIni(ByVal strRoot As String) As IniFile
-        blnSimulate = False
-        RMSPacket(ProgramPaths.RMSPacket & "\" & ProgramPaths.IniRMSPacket)
-        Return New IniFile(strRoot & "/RMS Packet/RMS Packet.ini")
-    End Function
-
     <Fact>
     Public Sub OnlyTheSignOnIsCutToEightyCharacters()
         Dim strRoot As String = Install()

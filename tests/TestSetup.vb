@@ -74,6 +74,13 @@ Module TestSetup
         form.GetType().GetMethod(strHandler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, If(e, EventArgs.Empty)})
     End Sub
 
+    ''' <summary>Updates RMS Packet.ini from the current values; returns the file.</summary>
+    Function RmsPacketIni(ByVal strRoot As String) As IniFile
+        blnSimulate = False
+        RMSPacket(ProgramPaths.RMSPacket & "\" & ProgramPaths.IniRMSPacket)
+        Return New IniFile(strRoot & "/RMS Packet/RMS Packet.ini")
+    End Function
+
     Function NewestLog(ByVal strPrefix As String) As String
         Dim files() As String = Directory.GetFiles(cThisApp.strLogFolder.Replace("\", "/"), strPrefix & "_*.txt")
         Array.Sort(files)
