@@ -32,7 +32,6 @@ Public Class frmCheckEnv
         frmMain.Show()
         Me.Hide()
         Me.Timer1.Enabled = False
-        Me.Finalize()
     End Sub
 
     Private Sub btnClipboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClipboard.Click

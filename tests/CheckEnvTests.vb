@@ -1,17 +1,21 @@
 Public Class CheckEnvTests
     Private Const AgwKey As String = "HKEY_CURRENT_USER\Software\AGWMonitor\AGWMonitor\SETTINGS"
 
-    Private Function RunCheck(ByVal strList As String) As String
+    Private Sub ServeList(ByVal strList As String)
         ' Without a network the check stops at a message box; fail instead of waiting for a click.
         Assert.True(My.Computer.Network.IsAvailable, "the check needs a network interface")
         WebPages("http://www.radio-net.example/downloads/checkthis.txt") = strList.Replace(vbCrLf, vbLf)
         WebPages("http://www.dnswatch.info/") = "<div>A record found: 127.0.0.1 </div>"
-        ' The window's first load runs init_app and the check in Dutch; the check is then run again in English,
-        ' as the main menu's Check Environment runs it.
+        ' The window's first load runs init_app and the check in Dutch.
         If Not CheckWindow().Created Then CheckWindow().Show()
-        Language.LangCode = clsLanguage.LangCodes.English
         ' A failed global DNS check turns the template off for the rest of the program's run.
         GetType(modChkEnv).GetField("blnGlobalDNSCheck", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, True)
+    End Sub
+
+    Private Function RunCheck(ByVal strList As String) As String
+        ServeList(strList)
+        ' The check is then run again in English, as the main menu's Check Environment runs it.
+        Language.LangCode = clsLanguage.LangCodes.English
         CheckAll()
         CheckWindow().Timer1.Enabled = False
         CheckWindow().Hide()
@@ -41,6 +45,19 @@ Public Class CheckEnvTests
         Assert.Equal(5000, CheckWindow().Timer1.Interval)
         Assert.Equal(strText.Replace(vbCrLf, vbLf) & vbLf, NewestLog("DWC_EnvironmentCheck").Replace(vbCrLf, vbLf))
         Assert.Contains("127.0.0.1" & vbTab & "localhost", File.ReadAllText(strRoot & "/CALLANIA/Winlink_hostsfile/hosts"))
+    End Sub
+
+    <Fact>
+    Public Sub CheckFromTheMenuAfterTheWindowWentOnByItselfKeepsTheMainWindow()
+        Install()
+        ServeList("Message,Hello station" & vbCrLf)
+        Raise(CheckWindow(), "Timer1_Tick")
+        Raise(MainWindow(), "EnglishToolStripMenuItem_Click")
+        Raise(MainWindow(), "CheckEnvironmentToolStripMenuItem_Click")
+        CheckWindow().Timer1.Enabled = False
+        CheckWindow().Hide()
+        Assert.True(MainWindow().EnglishToolStripMenuItem.Checked)
+        Assert.Equal(1, Split(NewestLog("DWC_EnvironmentCheck"), "No errors found.").Length - 1)
     End Sub
 
     <Fact>
