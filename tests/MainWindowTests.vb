@@ -42,6 +42,15 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub HelpDocumentsAreBesideTheProgram()
+        ' The names that the User Manual and Release Notes handlers open, Dutch and English.
+        For Each strName As String In {"_GebruikerHandleiding.pdf", "_usermanual.pdf", "_ReleaseNotes_NL.pdf", "_ReleaseNotes_EN.pdf"}
+            Dim strFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Global.BrimeTor.My.MyProject.Application.Info.ProductName & strName)
+            Assert.StartsWith("%PDF-", File.ReadAllText(strFile))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ProgramLocationsTabChecksTheFolders()
         Dim strRoot As String = Install()
         Directory.Delete(strRoot & "/RMS Relay", True)
