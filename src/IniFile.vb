@@ -53,10 +53,6 @@ Public Class IniFile
         WriteString(strSection, strKey, CStr(intValue))
     End Sub
 
-    Public Sub WriteBoolean(ByVal strSection As String, ByVal strKey As String, ByVal blnValue As Boolean)
-        WriteString(strSection, strKey, blnValue.ToString())
-    End Sub
-
     Private Function ReadLines() As List(Of String)
         If Not System.IO.File.Exists(strPath) Then Return New List(Of String)
         Return New List(Of String)(System.IO.File.ReadAllLines(strPath))

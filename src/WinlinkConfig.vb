@@ -178,7 +178,7 @@ Module WinlinkConfig
         End If
 
         '--- Scheduler config - write the dummy startup .vbs file, and the INI file
-        If (Sitedata.StartupMode = C_MODE_PACLINK_SCHEDULER) Then
+        If (Sitedata.StartupMode = C_MODE_PACLINK_SCHEDULER) And (blnSimulate = False) Then
             Create_scheduler_dummy_script()
             SchrijfBrarevelINIFile(strCALLANIA_SW_Root & "\callania\callania_paclinkscheduler\daresdigi.ini")
         End If
@@ -411,7 +411,7 @@ Module WinlinkConfig
         UpdateSimulateINI(C_MODE_PACLINK, "AGW Password", "")
         Select Case Sitedata.StartupMode
             Case C_MODE_PACLINK
-                UpdateSimulateINI(C_MODE_PACLINK, "Use RMS Relay", "False")
+                UpdateSimulateINI("Properties", "Use RMS Relay", "False")
             Case C_MODE_RMSRELAYPACLINK
                 UpdateSimulateINI("Properties", "Use RMS Relay", "True")
                 UpdateSimulateINI("Properties", "RMS Relay IP Path", "localhost")
@@ -647,8 +647,8 @@ Module WinlinkConfig
         UpdateSimulateINI("Properties", "Site Callsign", Sitedata.Callsign)
         UpdateSimulateINI("Properties", "Grid Square", Sitedata.Locator)
         UpdateSimulateINI("Properties", "Password", Sitedata.WinlinkPassword)
-        objIniFile.WriteBoolean("Properties", "Enable HF Forwarding", Sitedata.blnHFForwarding)
-        objIniFile.WriteInteger("Properties", "OperatingMode", Sitedata.intOperatingMode)
+        UpdateSimulateINI("Properties", "Enable HF Forwarding", CStr(Sitedata.blnHFForwarding))
+        UpdateSimulateINI("Properties", "OperatingMode", CStr(Sitedata.intOperatingMode))
 
         'Enforce Update Notification on
         UpdateSimulateINI("Properties", "Update Notify", "True")

@@ -41,7 +41,7 @@ Partial Public Class frmMain
         ' Programs are stopped roughly in reverse of their start order, with AGW Packet Engine
         ' last, since every startup mode launches it first.
         proc_stop("AGWMonitor")
-        proc_stop("Paclink") : proc_stop("agwdigipeater")
+        proc_stop("Paclink") : proc_stop("daresdigi") : proc_stop("agwdigipeater")
 
         proc_stop("RMS Packet") : proc_stop("RMS Relay") : proc_stop("AGW Packet Engine")
 

@@ -85,7 +85,7 @@ Module modChkEnv
 
             Dim strFileContent As String = System.IO.File.ReadAllText(strCheckFile)
             tr1.Close()
-            Dim strLines() As String = Split(strFileContent, Chr(10))
+            Dim strLines() As String = Split(Replace(strFileContent, vbCrLf, vbLf), Chr(10))
 
             frmCheckEnv.TextBox1.Text = strStatusText
             frmCheckEnv.Refresh()
@@ -148,7 +148,7 @@ Module modChkEnv
                             blnError = True
                         ElseIf ChkProgram(results(1), results(2)) = False Then
                             blnError = True
-                            strStatusText = strStatusText & vbCrLf & "  ----> " & results(3)
+                            If results.Count > 3 Then strStatusText = strStatusText & vbCrLf & "  ----> " & results(3)
                         End If
 
                     Case "File"
@@ -167,7 +167,7 @@ Module modChkEnv
                             ' check if regkey value is equal to requested value
                             If ChkRegKeyValue(results(1), results(2), results(3)) = False Then
                                 blnError = True
-                                strStatusText = strStatusText & vbCrLf & "  ----> " & results(4)
+                                If results.Count > 4 Then strStatusText = strStatusText & vbCrLf & "  ----> " & results(4)
                             End If
                         Else
                             If ChkRegKey(results(1), results(2)) = False Then
@@ -177,7 +177,7 @@ Module modChkEnv
                     Case "InstallRoot"
                         If ChkInstallRoot(results(1)) = False Then
                             blnError = True
-                            strStatusText = strStatusText & vbCrLf & "  ----> " & results(2)
+                            If results.Count > 2 Then strStatusText = strStatusText & vbCrLf & "  ----> " & results(2)
                         End If
                     Case Else
                         'do nothing
@@ -603,7 +603,8 @@ Module modChkEnv
         Dim intIndex As Integer
         ChkProgram = False
         Program.strReleasedVersion = strVersion
-        Dim strV() As String = Split(strVersion, ".")
+        ' An empty version or missing parts count as 0.
+        Dim strV() As String = Split(If(strVersion = "", "0", strVersion) & ".0.0.0", ".")
         Program.intReleasedVersionMajor = CInt(strV(0))
         Program.intReleasedVersionMinor = CInt(strV(1))
         Program.intReleasedVersionBuild = CInt(strV(2))

@@ -105,7 +105,7 @@ Module modEmailClient
         last = UBound(EmailClients) 'Max Number of clients in EmailClients()
         For intEC = 1 To last
             With EmailClients(intEC)
-                If bPF64 Then
+                If bPF64 And bPF32 Then
                     If .is32bit Then
                         .PF = "Program Files (x86)"
                     Else

@@ -92,7 +92,7 @@ Module modInet
                             ' comment skip
                             Debug.Print("skipped comment " & line)
                         Else
-                            words = WhiteSpaceTrim(line).Split(" "c)
+                            words = WhiteSpaceTrim(Split(line, "#")(0)).Split(" "c)
                             Laatste = words.Count - 1
                             For i = 1 To Laatste
                                 If IPHosts Is Nothing Then

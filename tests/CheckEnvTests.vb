@@ -4,7 +4,8 @@ Public Class CheckEnvTests
     Private Sub ServeList(ByVal strList As String)
         ' Without a network the check stops at a message box; fail instead of waiting for a click.
         Assert.True(My.Computer.Network.IsAvailable, "the check needs a network interface")
-        WebPages("http://www.radio-net.example/downloads/checkthis.txt") = strList.Replace(vbCrLf, vbLf)
+        ' Served with the Windows line ends that the tests' lists carry.
+        WebPages("http://www.radio-net.example/downloads/checkthis.txt") = strList
         WebPages("http://www.dnswatch.info/") = "<div>A record found: 127.0.0.1 </div>"
         ' The window's first load runs init_app and the check in Dutch.
         If Not CheckWindow().Created Then CheckWindow().Show()
@@ -28,6 +29,7 @@ Public Class CheckEnvTests
         My.Computer.Registry.SetValue(AgwKey, "MONITORMYCOLOR", 255)
         Dim strText As String = RunCheck("Message,Hello station" & vbCrLf & "Hostname,start" & vbCrLf & "Hostname,localhost,127.0.0.1" & vbCrLf & _
             "Folder,c:\callania_sw\agwpe" & vbCrLf & "Program,c:\callania_sw\AGWMonitor\agwmonitor.exe,0.0.0.0,advice" & vbCrLf & _
+            "Program,c:\callania_sw\AGWMonitor\agwmonitor.exe,,advice" & vbCrLf & _
             "File,c:\callania_sw\paclink\bin\paclink.ini,True" & vbCrLf & "RegKey,HKEY_LOCAL_MACHINE\SOFTWARE\CALLANIA\Winlink,InstallPath" & vbCrLf & _
             "RegKey," & AgwKey & ",MONITORMYCOLOR,255,advice" & vbCrLf & "InstallRoot," & strRoot & ",advice" & vbCrLf)
         Assert.Contains("  done.", strText)
@@ -70,7 +72,8 @@ Public Class CheckEnvTests
             "Folder,c:\callania_sw\nothere" & vbCrLf & "Program,c:\callania_sw\nothere.exe,1.0.0.0,advice A" & vbCrLf & _
             "Program,c:\callania_sw\AGWMonitor\agwmonitor.exe,1.0.0.0,advice B" & vbCrLf & "File,c:\callania_sw\nothere.ini,False" & vbCrLf & _
             "File,c:\callania_sw\agwdigi\agwdigi.ini,True" & vbCrLf & "RegKey,HKEY_LOCAL_MACHINE\SOFTWARE\CALLANIA\Winlink,Nothere" & vbCrLf & _
-            "RegKey," & AgwKey & ",MONITORMYCOLOR,1,advice C" & vbCrLf & "InstallRoot,\callania_sw,advice D" & vbCrLf)
+            "RegKey," & AgwKey & ",MONITORMYCOLOR,1,advice C" & vbCrLf & "InstallRoot,\callania_sw,advice D" & vbCrLf & _
+            "Program,c:\callania_sw\AGWMonitor\agwmonitor.exe,1.2" & vbCrLf & "RegKey," & AgwKey & ",MONITORMYCOLOR,2" & vbCrLf & "InstallRoot,\other" & vbCrLf)
         Assert.Contains("FAIL: Global DNS IP adres van host localhost [127.0.0.1], is not equal to control value [127.0.0.2]", strText)
         Assert.Contains("FAIL: lokaal DNS IP address of host localhost [127.0.0.1] is not equal to control value [127.0.0.2]", strText)
         Assert.Contains("FAIL: Folder " & strRoot & "\nothere is not found.", strText)
@@ -81,6 +84,10 @@ Public Class CheckEnvTests
         Assert.Contains("FAIL: RegKey HKEY_LOCAL_MACHINE\SOFTWARE\CALLANIA\Winlink Nothere : Not found.", strText)
         Assert.Contains("FAIL: RegKey " & AgwKey & " MONITORMYCOLOR : Value : 255 not equal to 1" & vbCrLf & "  ----> advice C", strText)
         Assert.Contains("FAIL: RootDir  : " & strRoot & " Not equal to \callania_sw" & vbCrLf & "  ----> advice D", strText)
+        ' Lines without their advice, and a version of two parts.
+        Assert.Contains("released version = 1.2 (Older, on Major)).", strText)
+        Assert.Contains("FAIL: RegKey " & AgwKey & " MONITORMYCOLOR : Value : 255 not equal to 2", strText)
+        Assert.Contains("FAIL: RootDir  : " & strRoot & " Not equal to \other", strText)
         Assert.Contains("FAIL: Paclink Callsign Account MYCALL is not defined", strText)
         Assert.Contains("WARNING: Paclink Tactical Account(s) defined" & vbCrLf & "  ----> Following Tactical Accounts are currently defined: TAC1", strText)
         Assert.Contains("Errors found; program will not start automatically", strText)

@@ -25,7 +25,7 @@ Public Class IniFileTests
         Dim ini As New IniFile(strFile)
         ini.WriteString("a", "one", "first")
         ini.WriteInteger("A", "Four", 4)
-        ini.WriteBoolean("C", "Five", True)
+        ini.WriteString("C", "Five", "True")
         Assert.Equal(New String() {"; comment", "[A]", "one=first", "Two=2", "Four=4", "", "[B]", "Three=3", "", "[C]", "Five=True"}, File.ReadAllLines(strFile))
     End Sub
 

@@ -38,10 +38,13 @@ Public Class JobTests
 
     <Fact>
     Public Sub SimulateLogsTheDifferencesWithPasswordsMasked()
-        Install()
+        Dim strRoot As String = Install()
         MainWindow().txtCallsign.Text = "PA2SIM"
         MainWindow().txtEmailPW.Text = "mailsecret"
+        Choose(MainWindow().rbtOpModeRadioOnly)
+        Dim strRelayIni As String = File.ReadAllText(strRoot & "/RMS Relay/RMS Relay.ini")
         Raise(MainWindow(), "btnSimulate_Click")
+        Assert.Equal(strRelayIni, File.ReadAllText(strRoot & "/RMS Relay/RMS Relay.ini"))
         Dim strLog As String = NewestLog("DWC_Config")
         For Each strFile As String In {"agwpe.ini", "paclink.ini", "RMS Packet.ini", "agwdigi.ini", "RMS Relay.ini", "popalert.ini"}
             Assert.Contains("Begin check ", strLog)
@@ -49,6 +52,7 @@ Public Class JobTests
         Next
         Assert.Contains("  check Site Callsign to PA2SIM" & vbCrLf & "  *** not equal: MYCALL", strLog)
         Assert.Contains("  check EMail Password to ********" & vbCrLf & "  *** not equal: ********", strLog)
+        Assert.Contains("  check OperatingMode to 2" & vbCrLf & "  *** not equal: ", strLog)
         Assert.DoesNotContain("mailsecret", strLog)
         Assert.DoesNotContain("1234567890", strLog)
         Assert.True(MainWindow().btnShowLog.Enabled)
@@ -84,12 +88,18 @@ Public Class JobTests
     <Fact>
     Public Sub StopProgramsKillsTheProgramsByName()
         Install()
-        Dim strProgram As String = Path.Combine(Path.GetTempPath(), "AGWMonitor")
-        File.Copy("/bin/sleep", strProgram, True)
-        Dim proc As Process = Process.Start(New ProcessStartInfo(strProgram, "60") With {.UseShellExecute = False})
+        ' AGWMonitor runs in every mode, daresdigi in the scheduler mode.
+        Dim procs As New List(Of Process)
+        For Each strName As String In {"AGWMonitor", "daresdigi"}
+            Dim strProgram As String = Path.Combine(Path.GetTempPath(), strName)
+            File.Copy("/bin/sleep", strProgram, True)
+            procs.Add(Process.Start(New ProcessStartInfo(strProgram, "60") With {.UseShellExecute = False}))
+        Next
         Threading.Thread.Sleep(300)
         Raise(MainWindow(), "btnStopPrograms_Click")
-        Assert.True(proc.WaitForExit(5000))
+        For Each proc As Process In procs
+            Assert.True(proc.WaitForExit(5000))
+        Next
         Assert.True(blnProgramsStopped)
     End Sub
 

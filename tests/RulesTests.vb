@@ -48,7 +48,7 @@ Public Class RulesTests
         cThisApp.strBackupFolder &= "3"
         setStartupMode(C_MODE_PACLINK)
         WinlinkConfigFiles()
-        Assert.Equal("False", paclink.GetString("Paclink", "Use RMS Relay", ""))
+        Assert.Equal("False", paclink.GetString("Properties", "Use RMS Relay", ""))
     End Sub
 
     <Fact>

@@ -13,4 +13,20 @@ Public Class StartTests
         Assert.Equal(strRoot & "\paclink", ProgramPaths.Paclink)
         Assert.Equal(Color.LightGreen, MainWindow().lblFolderPaclink.BackColor)
     End Sub
+
+    <Fact>
+    Public Sub EmailClientsAreFoundInTheProgramFilesOfA32BitWindows()
+        ' Under Mono a Windows path is one file name in the current folder; touch makes it as it is spelled.
+        Dim strClient As String = "C:\Program Files\Mozilla Thunderbird\thunderbird.exe"
+        Process.Start("touch", """" & strClient & """").WaitForExit()
+        Environment.SetEnvironmentVariable("PROCESSOR_ARCHITECTURE", "x86")
+        Try
+            Install()
+        Finally
+            Environment.SetEnvironmentVariable("PROCESSOR_ARCHITECTURE", Nothing)
+            File.Delete(strClient)
+        End Try
+        Assert.True(EmailClients(2).Discovered)
+        Assert.Equal("C:\Program Files\Mozilla Thunderbird", EmailClients(2).ProgramPath)
+    End Sub
 End Class
