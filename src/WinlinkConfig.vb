@@ -164,7 +164,7 @@ Module WinlinkConfig
         If (True) Then
             If (blnFirstLine) Then
                 blnFirstLine = False
-                strLine = C_MODE_PACLINK
+                strLine = "Paclink"
             Else
                 strLine = strLine & ", Paclink"
             End If
@@ -401,14 +401,14 @@ Module WinlinkConfig
         UpdateSimulateINI("Properties", "Validate Link", "True")
         UpdateSimulateINI("Properties", "EMail Password", Sitedata.EmailPassword)
         UpdateSimulateINI("Properties", "Account Names", Sitedata.AccountsList)
-        UpdateSimulateINI(C_MODE_PACLINK, "AGW Location", "1")
-        UpdateSimulateINI(C_MODE_PACLINK, "AGW Port", "8000")
+        UpdateSimulateINI("Paclink", "AGW Location", "1")
+        UpdateSimulateINI("Paclink", "AGW Port", "8000")
         ' The trailing backslash is part of the stored path. The same value is written to the RMS
         ' Packet file.
-        UpdateSimulateINI(C_MODE_PACLINK, "AGW Path", strCALLANIA_SW_Root & "\agwpe\")
-        UpdateSimulateINI(C_MODE_PACLINK, "AGW Host", "Localhost")
-        UpdateSimulateINI(C_MODE_PACLINK, "AGW User Id", "")
-        UpdateSimulateINI(C_MODE_PACLINK, "AGW Password", "")
+        UpdateSimulateINI("Paclink", "AGW Path", strCALLANIA_SW_Root & "\agwpe\")
+        UpdateSimulateINI("Paclink", "AGW Host", "Localhost")
+        UpdateSimulateINI("Paclink", "AGW User Id", "")
+        UpdateSimulateINI("Paclink", "AGW Password", "")
         Select Case Sitedata.StartupMode
             Case C_MODE_PACLINK
                 UpdateSimulateINI("Properties", "Use RMS Relay", "False")
