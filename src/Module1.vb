@@ -55,8 +55,6 @@ Module Module1
     ''' </summary>
     Function getAppDataPath() As String
         Dim appdata As String
-        Dim programfiles As String
-        programfiles = My.Computer.FileSystem.SpecialDirectories.ProgramFiles + "\" + Application.CompanyName + "\" + Application.ProductName
         appdata = My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData
         appdata = appdata.Substring(0, appdata.LastIndexOf(System.IO.Path.DirectorySeparatorChar))
         Return appdata

@@ -344,7 +344,6 @@ Module WinlinkConfig
 
         strWinlinkPassword = objIniFileRMSPacket.GetString("Site Properties", "Password", "")
         strRMSBaseCallsign = objIniFileRMSPacket.GetString("Site Properties", "Base Callsign", "")
-        Dim strKeyCode = objIniFileRMSPacket.GetString("Site Properties", "KeyCode", "")
 
         Sitedata.WinlinkPassword = strWinlinkPassword
         Sitedata.RMSBaseCallsign = strRMSBaseCallsign

@@ -81,10 +81,7 @@ Module modChkEnv
                 Language.Translate(" created at ") & CStr(System.IO.File.GetLastWriteTime(strCheckFile)) & _
                 vbCrLf
 
-            Dim tr1 As TextReader = New StreamReader(strCheckFile)
-
             Dim strFileContent As String = System.IO.File.ReadAllText(strCheckFile)
-            tr1.Close()
             Dim strLines() As String = Split(Replace(strFileContent, vbCrLf, vbLf), Chr(10))
 
             frmCheckEnv.TextBox1.Text = strStatusText
@@ -99,7 +96,7 @@ Module modChkEnv
                 Dim results() As String = Split(currentline, ",")
                 Select Case results(0)
                     Case "Message"
-                        Dim strMessage = CStr(results(1))
+                        Dim strMessage = results(1)
                         Beep()
 
                         strStatusText = strStatusText & vbCrLf & StrDup(3, "=") & Language.Translate("Message") & StrDup(6, "=") & vbCrLf
