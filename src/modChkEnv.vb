@@ -645,15 +645,15 @@ Module modChkEnv
     Public Function getVersion() As Boolean
 
         ' get version of current program
-        Dim strFout As String = Program.strProgramFolder & "\" & Program.strProgramFilename
+        Dim strProgramFile As String = Program.strProgramFolder & "\" & Program.strProgramFilename
 
-        Dim myStinfo As System.Diagnostics.FileVersionInfo = _
-            System.Diagnostics.FileVersionInfo.GetVersionInfo(strFout)
+        Dim myVersionInfo As System.Diagnostics.FileVersionInfo = _
+            System.Diagnostics.FileVersionInfo.GetVersionInfo(strProgramFile)
 
-        Program.intInstalledVersionMajor = myStinfo.ProductMajorPart
-        Program.intInstalledVersionMinor = myStinfo.ProductMinorPart
-        Program.intInstalledVersionBuild = myStinfo.ProductBuildPart
-        Program.intInstalledVersionRevision = myStinfo.ProductPrivatePart
+        Program.intInstalledVersionMajor = myVersionInfo.ProductMajorPart
+        Program.intInstalledVersionMinor = myVersionInfo.ProductMinorPart
+        Program.intInstalledVersionBuild = myVersionInfo.ProductBuildPart
+        Program.intInstalledVersionRevision = myVersionInfo.ProductPrivatePart
         Program.strInstalledVersion = CStr(Program.intInstalledVersionMajor) & "." & _
                             CStr(Program.intInstalledVersionMinor) & "." & _
                             CStr(Program.intInstalledVersionBuild) & "." & _

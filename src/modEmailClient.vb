@@ -18,11 +18,11 @@ Module modEmailClient
         Dim intEC, i As Integer
         intEC = -1
 
-        Dim strIniSession As String
-        strIniSession = "EmailClient"
+        Dim strIniSection As String
+        strIniSection = "EmailClient"
         intEmailClient = -1
         Dim strID As String
-        strID = INI.GetString(strIniSession, "Emailclient", "N/A")
+        strID = INI.GetString(strIniSection, "Emailclient", "N/A")
         For i = 0 To UBound(EmailClients)
             If EmailClients(i).Discovered Then
                 intEC = intEC + 1
@@ -36,12 +36,12 @@ Module modEmailClient
 
     Public Sub IniWriteEmailClient()
         Dim INI As New IniFile(cThisApp.strIniFilePath)
-        Dim strIniSession As String
-        strIniSession = "EmailClient"
+        Dim strIniSection As String
+        strIniSection = "EmailClient"
         If intEmailClient = -1 Then
-            INI.WriteString(strIniSession, "Emailclient", "N/A")
+            INI.WriteString(strIniSection, "Emailclient", "N/A")
         Else
-            INI.WriteString(strIniSession, "Emailclient", EmailClients(intEmailClient).Name)
+            INI.WriteString(strIniSection, "Emailclient", EmailClients(intEmailClient).Name)
         End If
     End Sub
 
